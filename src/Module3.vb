@@ -63,7 +63,7 @@ Module Module3
             ' The match is case-sensitive, so only a lower-case ".txt" ending is listed.
             If Right(FilesL, 4) = ".txt" Then
                 ' MyFolder_Val is passed ByRef, so each call overwrites it with the folder part of
-                ' that path, trailing backslash included.
+                ' that path, trailing separator included.
                 FileNameL = Devide_FileName(FilesL, MyFolder_Val)
                 If Left(FileNameL, 2) = "Z-" Or Left(FileNameL, 2) = "z-" Then
                     Dialog1.ListBox1.Items.Add(FileNameL)
@@ -74,8 +74,9 @@ Module Module3
 
     End Sub
     ''' <summary>
-    ''' Finds the last backslash. "C:\a\Z-1.txt" gives folder "C:\a\" and name "Z-1.txt"; with no
-    ''' backslash the folder is empty and the whole string is the name.
+    ''' Finds the last directory separator ("\" on Windows, "/" under Mono). "C:\a\Z-1.txt" gives
+    ''' folder "C:\a\" and name "Z-1.txt"; with no separator the folder is empty and the whole
+    ''' string is the name.
     ''' </summary>
     Function Devide_FileName(ByVal FileName As String, ByRef FolderName As String) As String
         Dim Co1, Co2 As Integer
@@ -86,7 +87,7 @@ Module Module3
         Do
             Co2 = Co1
             Co1 = Co1 + 1
-            Co1 = InStr(Co1, FileName, "\")
+            Co1 = InStr(Co1, FileName, IO.Path.DirectorySeparatorChar)
         Loop While Co1 <> 0
         FolderName = Left(FileName, Co2) 'フォルダ名
         NameL = Right(FileName, Len(FileName) - Co2) 'ファイル名
