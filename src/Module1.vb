@@ -27,6 +27,8 @@ Module Module1
         ' image over the 810x610 drawing area.
         pic.DrawImage(CopyImage, PicImageRect, 0, 0, 810, 610, _
                      GraphicsUnit.Pixel, ImgAttri)
+        ' Disposing flushes the drawing: under Mono the image shows on screen only then.
+        pic.Dispose()
     End Sub
     '-------ひとつの図形を描く-------
     Public Sub DrawFigure(ByVal FigureData As String)
