@@ -24,7 +24,7 @@ Public Class Dialog2
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Dim NameL, ListFiles As String
-        NameL = Trim(TextBox1.Text)
+        NameL = TextBox1.Text
         If Strings.Right(NameL, 4) = ".txt" Then NameL = Strings.Left(NameL, Len(NameL) - 4)
         If NameL = "" Then
             MsgBox("保存するファイル名を設定してください。", , " 保 存")
