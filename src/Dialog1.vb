@@ -1,5 +1,10 @@
 Public Class Dialog1
 
+    Private Sub Dialog1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Left = DlogLeft
+        Top = DlogTop
+    End Sub
+
     Private Sub Dialog1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Activate()
     End Sub
@@ -15,10 +20,14 @@ Public Class Dialog1
             MsgBox("読み込むファイルを選んでください。", , " 読 込")
             Exit Sub
         End If
-        FigureData = ReadFigureData(IO.Path.Combine(MyFolder_Val, ListBox1.SelectedItem))
-        DrawFigure(FigureData)
-        Form1.TextBox1.Text = MakeDataName(ListBox1.SelectedItem)
+        ' The dialog is closed first and the plane's repaint of its place is let run,
+        ' so that repaint does not wipe the figure drawn there.
+        Dim FileNameL As String = ListBox1.SelectedItem
         Close()
+        FigureData = ReadFigureData(IO.Path.Combine(MyFolder_Val, FileNameL))
+        Application.DoEvents()
+        DrawFigure(FigureData)
+        Form1.TextBox1.Text = MakeDataName(FileNameL)
     End Sub
 
     Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
