@@ -257,6 +257,8 @@ Public Class Form1
         CutLine = False
         ' InStrRev matches the last stored copy of the coordinates. The cut runs from the "["
         ' before it through the end of LineData, so the colour tag is removed with the segment.
+        ' The blanks that Str leaves after a transform are erased first, as on reading.
+        FigureData = EraseSpace(FigureData)
         k = InStrRev(FigureData, LineData)
         If k > 0 Then
             j = InStrRev(FigureData, "[", k)
@@ -364,7 +366,7 @@ Public Class Form1
             ' the latest colour.
             Atai0 = InStrRev(FigureData, "[", -1)
             Atai1 = InStr(Atai0, FigureData, "(")
-            If Strings.Right(FigureData, Len(FigureData) - Atai1 + 1) = LineData Then
+            If EraseSpace(Strings.Right(FigureData, Len(FigureData) - Atai1 + 1)) = LineData Then
                 FigureData = Strings.Left(FigureData, InStrRev(FigureData, "[", -1) - 1)
             End If
         End If

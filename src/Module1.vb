@@ -366,10 +366,11 @@ Hireki:     E = InStr(InStr(S, ExpZahyoData, ")") + 1, ExpZahyoData, ")")
         I = InStr(J + 1, JxPart, ")") : P4 = Val(Mid(JxPart, J + 1, I - J - 1))
         If P3 > P4 Then I = P3 : P3 = P4 : P4 = I
         ' Ranges that overlap or share an endpoint merge into their union, e.g. (0,20) and (20,50)
-        ' give (0,50). Any arrangement not listed returns "", which Togo treats as no merge.
+        ' give (0,50), and (0,100) and (20,50) give (0,100). Ranges that do not meet return "",
+        ' which Togo treats as no merge.
         If P1 <= P3 And P3 <= P2 And P2 <= P4 Then
             Return "(" & P1 & "," & P4 & ")"
-        ElseIf P1 = P3 And P4 < P2 Then
+        ElseIf P1 <= P3 And P4 < P2 Then
             Return "(" & P1 & "," & P2 & ")"
         ElseIf P3 < P1 And P1 <= P4 And P4 <= P2 Then
             Return "(" & P3 & "," & P2 & ")"

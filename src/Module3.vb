@@ -21,9 +21,8 @@ Module Module3
             'デリミタ設定
             '//////////////////////////////////////////////////////////
             Reader.TextFieldType = FileIO.FieldType.Delimited
-            ' 16 & 19 concatenates to the string "1619", so fields are split on that
-            ' four-character sequence, not on character codes 16 and 19.
-            Reader.SetDelimiters(16 & 19)
+            ' The delimiter is character codes 16 and 19, which a figure file never holds.
+            Reader.SetDelimiters(Chr(16) & Chr(19))
 
             'デリミタ位置で区切り、 currentRow にフィールド値を格納
             While Not Reader.EndOfData
@@ -31,8 +30,8 @@ Module Module3
                     currentRow = Reader.ReadFields()
                     '該当行のフィールドをすべて出力
                     For Each currentField In currentRow
-                        ' Fields are joined with no separator, so every "1619" and every line
-                        ' break is dropped from the returned text.
+                        ' Fields are joined with no separator, so every line break is dropped
+                        ' from the returned text.
                         BuffL = BuffL & currentField
                     Next
                 Catch ex As _
@@ -209,9 +208,7 @@ Module Module3
 
                 If Swap = Moji1 Then
                     Data = Left(Data, Ka - 1) & Right(Data, Len(Data) - KaE)
-                End If
-
-                If Moji2 = Moji1 Then
+                ElseIf Moji2 = Moji1 Then
                     Data = Left(Data, Ka - 1) & Right(Data, Len(Data) - KaE)
                 End If
 

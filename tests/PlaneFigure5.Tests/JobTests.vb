@@ -55,6 +55,15 @@ Public Class JobTests
         F1.DeleteButton.PerformClick()
         Assert.Equal("[Red](0,0)(2,3)", FigureData)
         Assert.Equal("", F1.x2.Text)
+
+        ' after a move, whose points carry the blanks of Str
+        Transform(F1.平行移動, "[Red](0,0)(2,3)")
+        F1.YokoTextBox.Text = "1" : F1.TateTextBox.Text = "0"
+        F1.HeikoIdoButton.PerformClick()
+        F1.ModeListBox.SelectedIndex = 1
+        SetPoints("1", "0", "3", "3")
+        F1.DeleteButton.PerformClick()
+        Assert.Equal("", FigureData)
     End Sub
 
     <Fact>
@@ -152,6 +161,10 @@ Public Class JobTests
         D1.OK_Button.PerformClick()
         Assert.Equal("[Red](0,0)(0,2)[Red](0,2)(2,2)", FigureData)
         Assert.Equal("sq.txt", F1.TextBox1.Text)
+
+        ' the digits 1619 are kept
+        IO.File.WriteAllText(IO.Path.Combine(MyFolder_Val, "Z-far.txt"), "[Red](0,0)(1619,5)")
+        Assert.Equal("[Red](0,0)(1619,5)", ReadFigureData(IO.Path.Combine(MyFolder_Val, "Z-far.txt")))
     End Sub
 
     ''' <summary>A new empty data folder, named with its trailing separator as GetFileNames leaves it.</summary>

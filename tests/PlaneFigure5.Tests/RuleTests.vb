@@ -21,6 +21,8 @@ Public Class RuleTests
         ' across two joined collinear segments of one colour, but not of two colours
         Assert.Equal("[Red](0, 0)(1, 1.5)[Red](3, 4.5)(4, 6)", EraseLine("[Red](0,0)(2,3)[Red](2,3)(4,6)", "(1,1.5)(3,4.5)"))
         Assert.Equal("[Red](0,0)(2,3)[Blue](2,3)(4,6)", EraseLine("[Red](0,0)(2,3)[Blue](2,3)(4,6)", "(1,1.5)(3,4.5)"))
+        ' a whole line holding a shorter segment of its colour
+        Assert.Equal("", EraseLine("[Red](-10,0)(10,0)[Red](-5,0)(5,0)", "(-10,0)(10,0)"))
         ' a vertical segment
         Assert.Equal("[Red](1,0)(1,1)[Red](1,2)(1,5)", EraseLine("[Red](1,0)(1,5)", "(1,1)(1,2)"))
         ' a line that is not in the figure
@@ -49,6 +51,8 @@ Public Class RuleTests
     Public Sub CutDuplicationsKeepsTheLastOfARepeatedSegment()
         Assert.Equal("[L](3,4)(1,2)", CutDuplications("[L](1,2)(3,4)[L](3,4)(1,2)"))
         Assert.Equal("[Blue](1,1)(4,4)[Red](0,0)(2,3)", CutDuplications("[Red](0,0)(2,3)[Blue](1,1)(4,4)[Red](0,0)(2,3)"))
+        ' a segment whose two points are equal
+        Assert.Equal("[L](0,0)(2,2)[L](1,1)(1,1)", CutDuplications("[L](1,1)(1,1)[L](0,0)(2,2)[L](1,1)(1,1)"))
     End Sub
 
     <Fact>
