@@ -241,10 +241,10 @@ Public Class Form1
         SenbunSakujyo = True
         LineData1 = "(" & ShisyaGonyu(x1) & "," & ShisyaGonyu(y1) & ")(" & ShisyaGonyu(x2) & "," & ShisyaGonyu(y2) & ")"
         ' The reversed form is built because a segment may be stored either way round. Both
-        ' CutLine calls always run, since "=" does not short-circuit.
+        ' CutLine calls always run, since "Or" does not short-circuit.
         LineData2 = "(" & ShisyaGonyu(x2) & "," & ShisyaGonyu(y2) & ")(" & ShisyaGonyu(x1) & "," & ShisyaGonyu(y1) & ")"
         '
-        If CutLine(LineData1) = CutLine(LineData2) Then
+        If Not (CutLine(LineData1) Or CutLine(LineData2)) Then
             MsgBox("線分 (" & x1 & "," & y1 & ") - (" & x2 & "," & y2 & ") はありません。", , _
                    "設定を確かめてください。")
             SenbunSakujyo = False
@@ -394,14 +394,14 @@ Public Class Form1
     Public Function ShisyaGonyu(ByVal Atai As String) As String     ' str を小数第一位にする
         '*****************************************************************************
         Dim d As Single
-        ' The value is kept to one decimal by working in tenths. For example, "2.34" gives
-        ' Int(23.45) = 23, so 2.3, and "-1.27" gives -Int(12.75) = -12, so -1.2. The negative
+        ' The value is rounded to one decimal by working in tenths. For example, "2.34" gives
+        ' Int(23.9) = 23, so 2.3, and "-1.27" gives -Int(13.2) = -13, so -1.3. The negative
         ' branch keeps the result symmetric about zero. Non-numeric text reads as 0.
         d = 10 * Val(Atai)
         If d < 0 Then
-            ShisyaGonyu = -Int(-d + 0.05) / 10
+            ShisyaGonyu = -Int(-d + 0.5) / 10
         Else
-            ShisyaGonyu = Int(d + 0.05) / 10
+            ShisyaGonyu = Int(d + 0.5) / 10
         End If
     End Function
 
@@ -505,6 +505,7 @@ Public Class Form1
         ' associated with its type.
         myProcess.StartInfo.FileName = HelpHtmlFile
         myProcess.Start()
+        myProcess.Dispose()
     End Sub
 
     '*************************************************************

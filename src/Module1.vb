@@ -29,6 +29,7 @@ Module Module1
                      GraphicsUnit.Pixel, ImgAttri)
         ' Disposing flushes the drawing: under Mono the image shows on screen only then.
         pic.Dispose()
+        ImgAttri.Dispose()
     End Sub
     '-------ひとつの図形を描く-------
     Public Sub DrawFigure(ByVal FigureData As String)
@@ -75,7 +76,10 @@ Module Module1
         ' The origin is pixel (405,306) with y flipped; two pixels per tenth make one unit 20
         ' pixels. Drawing through CreateGraphics is not kept and vanishes when the PictureBox
         ' repaints.
-        Form2.PictureBox1.CreateGraphics.DrawLine(pen, midX + 2 * x1, MidY - 2 * y1, midX + 2 * x2, MidY - 2 * y2)
+        Dim g As Graphics = Form2.PictureBox1.CreateGraphics
+        g.DrawLine(pen, midX + 2 * x1, MidY - 2 * y1, midX + 2 * x2, MidY - 2 * y2)
+        g.Dispose()
+        pen.Dispose()
     End Sub
     '-----色を色データへ変換------
     Public Function TransColorIN(ByVal Col As String) As Color

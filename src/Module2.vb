@@ -1,7 +1,7 @@
 Module Module2
     Public Sub Closer()
-        ' Int(11 * Rnd()) yields 0 to 10; each pattern gets its own step size.
-        Select Case CInt(Int(11 * Rnd()))
+        ' Int(12 * Rnd()) yields 0 to 11; each pattern gets its own step size.
+        Select Case CInt(Int(12 * Rnd()))
             Case Is = 0
                 Call Shed1(1)
             Case Is = 1
