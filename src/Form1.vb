@@ -512,7 +512,7 @@ Public Class Form1
     ' Format processing
 
     Private Sub 画像の初期化Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FormatButton.Click
-        Dim Attack As MsgBoxResult
+        Dim res As MsgBoxResult
         '
         If FigureData = "" Then
             MsgBox("消去する画像はありません。", , " 画像の消去")
@@ -520,8 +520,8 @@ Public Class Form1
             Exit Sub
         End If
         '
-        Attack = MsgBox("現在の画像を廃棄していいですか ？", MsgBoxStyle.YesNo, " 画像の初期化")
-        If Attack = MsgBoxResult.Yes Then       ' 現在の全データを破棄していいか またはYes
+        res = MsgBox("現在の画像を廃棄していいですか ？", MsgBoxStyle.YesNo, " 画像の初期化")
+        If res = MsgBoxResult.Yes Then       ' 現在の全データを破棄していいか またはYes
             FigureData = ""
             x1.Text = ""
             y1.Text = ""
@@ -848,7 +848,7 @@ Public Class Form1
 
     '******************** ひとつの座標処理 
     Public Function KaitenIdoValu(ByVal ZahyoData As String, ByVal dk As Integer) As String
-        Dim Animal, Tori As Double
+        Dim KaitenX, KaitenY As Double
         Dim Atai0 As Integer
         Dim x, y, k As Single
         Atai0 = InStr(ZahyoData, ",")
@@ -860,9 +860,9 @@ Public Class Form1
         ' This is x' = x cos k + y sin k and y' = y cos k - x sin k. With y pointing up, that
         ' turns the point clockwise about (0,0). For example, (0,1) at 90 degrees goes to about
         ' (1,0).
-        Animal = y * Math.Sin(k) + x * Math.Cos(k)        ' 座標を逆転換する
-        Tori = y * Math.Cos(k) - x * Math.Sin(k)
-        KaitenIdoValu = Animal & "," & Tori
+        KaitenX = y * Math.Sin(k) + x * Math.Cos(k)        ' 座標を逆転換する
+        KaitenY = y * Math.Cos(k) - x * Math.Sin(k)
+        KaitenIdoValu = KaitenX & "," & KaitenY
     End Function
 
     Private Sub 回転_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KaitenTextBox.Enter
@@ -937,14 +937,14 @@ Public Class Form1
 
     '********************************************* ひとつの座標の変換処理
     Public Function KakudaiValu(ByVal ZahyoData As String, ByVal BI As Single) As String
-        Dim Nagoya, Toyota As Single
+        Dim KakudaiX, KakudaiY As Single
         Dim Atai0 As Integer
         Atai0 = InStr(ZahyoData, ",")
-        Nagoya = BI * Val(Strings.Left(ZahyoData, Atai0 - 1))            ' 変換する座標の x
-        Toyota = BI * Val(Strings.Right(ZahyoData, Len(ZahyoData) - Atai0))    ' 変換する座標の y
+        KakudaiX = BI * Val(Strings.Left(ZahyoData, Atai0 - 1))            ' 変換する座標の x
+        KakudaiY = BI * Val(Strings.Right(ZahyoData, Len(ZahyoData) - Atai0))    ' 変換する座標の y
         ' Str adds a leading blank to non-negative results, and the mirror and parse code must
         ' tolerate that blank.
-        KakudaiValu = Str(Nagoya) & "," & Str(Toyota)
+        KakudaiValu = Str(KakudaiX) & "," & Str(KakudaiY)
     End Function
 
     Private Sub 拡大分子_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BunshiTextBox.Enter

@@ -556,17 +556,17 @@ Hireki:     E = InStr(InStr(S, ExpZahyoData, ")") + 1, ExpZahyoData, ")")
         If y0 = 0 Then
             Return "(" & Val(i) / 10 & "," & Val(x0) / 10 & ")" & "(" & Val(Dt) / 10 & "," & Val(A) / 10 & ")"
         Else
-            ' Bunbo here is the numerator: y = (x0/y0)*(i/10) + A/C put over the single
-            ' denominator 10*y0*C. E.g. (2,1,1,1)(0,20) gives 10/10 = 1 at the start and
+            ' Bunshi / Bunbo is y = (x0/y0)*(i/10) + A/C put over the single denominator
+            ' 10*y0*C. E.g. (2,1,1,1)(0,20) gives 10/10 = 1 at the start and
             ' (2*1*20+10)/10 = 5 at the end, i.e. points (0,1) and (2,5).
-            Bunbo = x0 * C * i + y0 * A * 10 : Bunshi = 10 * y0 * C
-            Yakusu = GCM(Math.Abs(Bunbo), Math.Abs(Bunshi))
-            Bunbo = Bunbo / Yakusu
+            Bunshi = x0 * C * i + y0 * A * 10 : Bunbo = 10 * y0 * C
+            Yakusu = GCM(Math.Abs(Bunshi), Math.Abs(Bunbo))
             Bunshi = Bunshi / Yakusu
-            SY = Bunbo / Bunshi
-            Bunbo = x0 * C * Dt + y0 * A * 10 : Bunshi = 10 * y0 * C
-            Yakusu = GCM(Math.Abs(Bunbo), Math.Abs(Bunshi))
-            CY = Bunbo / Bunshi
+            Bunbo = Bunbo / Yakusu
+            SY = Bunshi / Bunbo
+            Bunshi = x0 * C * Dt + y0 * A * 10 : Bunbo = 10 * y0 * C
+            Yakusu = GCM(Math.Abs(Bunshi), Math.Abs(Bunbo))
+            CY = Bunshi / Bunbo
             ' Str gives non-negative values a leading space, so the output reads "(0, 1)"; Val
             ' skips the space when it is read again.
             Return "(" & Val(i) / 10 & "," & Str(SY) & ")" & "(" & Val(Dt) / 10 & "," & Str(CY) & ")"
