@@ -564,7 +564,7 @@ Public Class Form1
     '
     ' * * * * * 終了 押された ときの処理 
     '
-    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ENDButton.Click
+    Private Sub ENDButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ENDButton.Click
         Dim res As MsgBoxResult
         '
 
@@ -620,7 +620,7 @@ Public Class Form1
         EraseSpacePlus = Data
     End Function
     '
-    Private Sub 変形Tag_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
+    Private Sub 変形Tag_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
         SetTabStop(TabControl1.Name)
     End Sub
     '
@@ -791,11 +791,11 @@ Public Class Form1
         HeikoIdoValu = HeikoIdoValu & "," & Str(R)
     End Function
 
-    Private Sub 横移動_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles YokoTextBox.Enter
+    Private Sub 横移動_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles YokoTextBox.Enter
         YokoTextBox.SelectAll()
     End Sub
     '
-    Private Sub 縦移動_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TateTextBox.Enter
+    Private Sub 縦移動_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TateTextBox.Enter
         TateTextBox.SelectAll()
     End Sub
 
@@ -865,11 +865,11 @@ Public Class Form1
         KaitenIdoValu = KaitenX & "," & KaitenY
     End Function
 
-    Private Sub 回転_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KaitenTextBox.Enter
+    Private Sub 回転_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KaitenTextBox.Enter
         KaitenTextBox.SelectAll()
     End Sub
 
-    Private Sub TabControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl1.GotFocus
+    Private Sub TabControl_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl1.GotFocus
         ' The denominator is reset to 1 every time the tab control gets focus, so an earlier
         ' fraction is not kept.
         BunboTextBox.Text = "1"
@@ -947,15 +947,15 @@ Public Class Form1
         KakudaiValu = Str(KakudaiX) & "," & Str(KakudaiY)
     End Function
 
-    Private Sub 拡大分子_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BunshiTextBox.Enter
+    Private Sub 拡大分子_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BunshiTextBox.Enter
         BunshiTextBox.SelectAll()
     End Sub
 
-    Private Sub 拡大分母_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BunboTextBox.Enter
+    Private Sub 拡大分母_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BunboTextBox.Enter
         BunboTextBox.SelectAll()
     End Sub
 
-    Private Sub Tag_Change(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.Click
+    Private Sub Tag_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.Click
         ' The step-through tab is skipped here because it draws only part of the figure.
         If TabControl1.SelectedTab.Name <> "線分順に表示" Then
             DrawFigure(FigureData)

@@ -20,7 +20,7 @@ Public Class Form2
     ''' <summary>
     ''' Destroying this window's handle also tears down Form1.
     ''' </summary>
-    Private Sub Form2_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
+    Private Sub Form2_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
         Form1.Dispose()
     End Sub
     Private Sub Form2_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
@@ -39,7 +39,7 @@ Public Class Form2
         Form1.TopMost = False
     End Sub
 
-    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Form2_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If e.CloseReason = CloseReason.UserClosing Then
         End If
     End Sub
