@@ -489,8 +489,6 @@ Public Class Form1
     'Save processing
 
     Private Sub 保存Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
-        Dim S As String
-        S = FigureData      '   遊び
         If FigureData = "" Then
             MsgBox("保存する画像はありません。", , " 保 存")
         Else
@@ -768,7 +766,6 @@ Public Class Form1
         ' ** dy は小数第一位になっている
         Atai0 = Len(dy)
         dy = Strings.Left(dy, Atai0 - 1) & "." & Strings.Right(dy, 1)
-        Atai0 = 1
         Atai1 = InStr(INLineData, ")")
         p1 = "(" & HeikoIdoValu(Mid(INLineData, 2, Atai1 - 2), dx, dy) & ")("
         Atai0 = InStr(Atai1, INLineData, "(")
@@ -837,7 +834,6 @@ Public Class Form1
     Public Function LineKaitenIdo(ByVal INLineData As String, ByVal ds As Integer) As String
         Dim Atai0, Atai1 As Integer
         Dim p1, p2 As String
-        Atai0 = 1
         Atai1 = InStr(INLineData, ")")
         p1 = "(" & KaitenIdoValu(Mid(INLineData, 2, Atai1 - 2), ds) & ")("
         Atai0 = InStr(Atai1, INLineData, "(")
@@ -926,7 +922,6 @@ Public Class Form1
     Public Function LineKakudai(ByVal INLineData As String, ByVal BI As Single) As String
         Dim Atai0, Atai1 As Integer
         Dim p1, p2 As String
-        Atai0 = 1
         Atai1 = InStr(INLineData, ")")
         p1 = "(" & KakudaiValu(Mid(INLineData, 2, Atai1 - 2), BI) & ")("
         Atai0 = InStr(Atai1, INLineData, "(")

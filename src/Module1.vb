@@ -146,7 +146,7 @@ Module Module1
     '-----座標データを要素座標データに変換-----
     Public Function LineExpresion(ByVal FData As String) As String
         Dim I, J, K As Integer
-        Dim Sdata, Expdata As String
+        Dim Sdata As String
         ' Each record keeps its "[colour]" marker, and its two points become "(equation)(range)".
         I = InStr(FData, "[") : LineExpresion = ""
         Do While I <> 0
@@ -160,10 +160,9 @@ Module Module1
     End Function
     '-----座標データを代数式に変換-----
     Public Function MakeInnerData(ByVal PointData As String) As String
-        Dim AX, AY, A1, A2, Y1, Y2, K1, K2 As Integer
-        Dim C1, C2, I, J, AZ As Integer
-        Dim BX, BX1, BY, BY1, BZ As Object
-        Dim CTen As Integer
+        Dim AY, A1, A2, Y1, K1, K2 As Integer
+        Dim C1, C2, I, J As Integer
+        Dim BX, BY As Object
         I = InStr(PointData, "(")
         J = InStr(I, PointData, ",")
         ' Coordinates are held as tenths in Integers; assigning 10*Val rounds to whole tenths
@@ -248,9 +247,6 @@ Module Module1
         If C1 = 0 Then
             C2 = 1
         End If
-        If C1 = 0 Then
-            C2 = 1
-        End If
         If A1 < K1 Then
             Return "(" & Y1 & "," & AY & "," & C1 & "," & C2 & ")" & "(" & A1 & "," & K1 & ")"
         Else
@@ -259,7 +255,6 @@ Module Module1
     End Function
     '-----図形の統合-----
     Public Function LineIntegration(ByVal ExpZahyoData As String) As String
-        Dim YhaniD As String '新しい要素画面座標e.g:[violet](20,0.5,60,40)(30,50)
         Dim S, E As Integer
         Dim MaeLine, AtoLine As String '代数式座標e.g:[violet](20,0.5,60,40)(30,50)
         Dim TogoData As String
@@ -384,15 +379,15 @@ Hireki:     E = InStr(InStr(S, ExpZahyoData, ")") + 1, ExpZahyoData, ")")
     End Function
     '-----図形GCの要素線からFGを削除-----
     Public Function RemoveLine(ByVal ExpData As String, ByVal RMLine As String) As String
-        Dim Sdata, Ydata, Cdata, OneLine, OneTatePart, Temp As String
+        Dim Sdata, Cdata, OneLine, OneTatePart, Temp As String
         Dim S, E, Ipos, Jpos, Kpos As Integer
-        Dim KxPart, RxPart, KPart, RPart, RDomain, IMarker, RMLinePart As String
+        Dim KxPart, RxPart, KPart, RPart, RDomain, RMLinePart As String
         Dim RMRPart, RMKPart As String
-        Sdata = "" : OneLine = "" : Dim Yoko As Boolean
+        Sdata = "" : OneLine = ""
         Temp = "" : S = InStr(RMLine, "]")
         KxPart = Right(RMLine, Len(RMLine) - S) : S = InStr(KxPart, ")")
         RMLinePart = Left(KxPart, S) : RxPart = Right(KxPart, Len(KxPart) - S)
-        IMarker = "" : S = InStr(ExpData, "[")
+        S = InStr(ExpData, "[")
         ' A removal line whose equation ends in ",0)" is vertical; vertical records are matched by
         ' x-range alone, and colour is not compared.
         If Right(RMLinePart, Len(RMLinePart) - InStrRev(RMLinePart, ",") + 1) = ",0)" Then
@@ -442,7 +437,6 @@ Hireki:     E = InStr(InStr(S, ExpZahyoData, ")") + 1, ExpZahyoData, ")")
             Kpos = InStr(ExpData, "]") : OneTatePart = Mid(ExpData, S, Kpos - S + 1)
             E = InStr(ExpData, ")") : OneLine = Mid(ExpData, S, E - S + 1)
             Ipos = InStr(E + 1, ExpData, ")") : Cdata = Mid(ExpData, E + 1, Ipos - E)
-            Ydata = Left(ExpData, Ipos)
             ExpData = Right(ExpData, Len(ExpData) - Ipos)
             ' OneTatePart comes from the record itself, so sloped records match on equation text
             ' regardless of colour; their x-ranges are then cut.
@@ -513,7 +507,7 @@ Hireki:     E = InStr(InStr(S, ExpZahyoData, ")") + 1, ExpZahyoData, ")")
     End Function
     '-----外部データを作る
     Public Function MakeOutData(ByVal Expdata As String) As String
-        Dim FigurePart, GroupMarker, OneLine, OneZahyoData As String
+        Dim FigurePart, GroupMarker, OneZahyoData As String
         Dim S, E As Integer
         MakeOutData = "" : S = InStr(Expdata, "[")
         Do While S <> 0

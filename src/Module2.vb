@@ -1,7 +1,7 @@
 Module Module2
     Public Sub Closer()
         ' Int(12 * Rnd()) yields 0 to 11; each pattern gets its own step size.
-        Select Case CInt(Int(12 * Rnd()))
+        Select Case Int(12 * Rnd())
             Case Is = 0
                 Call Shed1(1)
             Case Is = 1
@@ -222,7 +222,7 @@ Module Module2
         Dim i As Single
         '---------------------------------------------
         For i = -20 To 20 Step s / 4
-            DrawLineInt(-20, 15, CSng(-i), -15, Color.White, 1)
+            DrawLineInt(-20, 15, -i, -15, Color.White, 1)
             Dim u As Single
             u = 3 * i / 4
             DrawLineInt(-20, 15, 20, CInt(u), Color.White, 1)
