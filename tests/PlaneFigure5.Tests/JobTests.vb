@@ -3,7 +3,8 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True, MaxParallelThreads:=1)>
 
 ''' <summary>
-''' One test a job of the control panel, through Form1's own buttons, boxes, mode list and tabs.
+''' One test for each task of the control panel, through Form1's own buttons, boxes, mode list
+''' and tabs.
 ''' </summary>
 Public Class JobTests
     Private ReadOnly F1 As Form1 = My.MyProject.Forms.Form1

@@ -1,5 +1,6 @@
 ''' <summary>
-''' The rules the jobs rest on: erasing, the checks of the boxes, rounding, and the file helpers.
+''' The rules the control panel's tasks rest on: erasing, the checks of the boxes, rounding, and
+''' the file helpers.
 ''' </summary>
 Public Class RuleTests
     Private ReadOnly F1 As Form1 = My.MyProject.Forms.Form1
